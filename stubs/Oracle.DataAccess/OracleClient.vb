@@ -142,15 +142,6 @@ Public Class OracleDataReader
     End Property
 
     '************************************************************
-    'comment 列番号で値を返す
-    '************************************************************
-    Default Public ReadOnly Property Item(ByVal intIndex As Integer) As Object
-        Get
-            Return mrdrMy(intIndex)
-        End Get
-    End Property
-
-    '************************************************************
     'comment リーダーを閉じる
     '************************************************************
     Public Sub Close()
