@@ -49,7 +49,7 @@ Public Class SizePatternTests
         ' サイズ 9 は無い : 外部結合で行は残り 空白
         Assert.Equal({"婦人", "XL", ""}, {fncCell(frm, 1, "NM"), fncCell(frm, 1, "NM1"), fncCell(frm, 1, "NM2")})
         Dim pnl = fncCtl(Of cntFkeyPanel86.cntFkeyPanel86)(frm, "CntFP")
-        Assert.Equal("F5" & vbCrLf & "表示", pnl.Controls("btnF5").Text.Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+        Assert.Equal("F5" & vbCrLf & "表示", pnl.Controls("btnF5").Text)
         Assert.True(pnl.Controls("btnF3").Enabled)
         Assert.False(pnl.Controls("btnF12").Enabled)
         psbKey(frm, 1)

@@ -9,7 +9,6 @@ Namespace GrapeCity.ActiveReports.Export.Pdf.Section
 
     <Flags>
     Public Enum PdfPermissions
-        None = 0
         AllowPrint = 1
         AllowModifyContents = 2
         AllowCopy = 4
