@@ -568,10 +568,10 @@ Public Class mFrmSizePattern_Out
         Select Case intMaster
             Case 1361 'def
                 ' The screen shows pattern codes 1 to 99, but they are stored in SNAME.MAIN as 701
-                ' to 799, so 700 is added here. The default "1" and "99" become 701 and 799. Both
-                ' boxes must hold whole numbers for CLng.
-                mlngCond3_From = CLng(txtCond3_From.Text) + 700
-                mlngCond3_To = CLng(txtCond3_To.Text) + 700
+                ' to 799, so 700 is added here. The default "1" and "99" become 701 and 799. Val
+                ' reads an empty box or non-digits as 0.
+                mlngCond3_From = CLng(Val(txtCond3_From.Text)) + 700
+                mlngCond3_To = CLng(Val(txtCond3_To.Text)) + 700
                 mstrSQL_Main1 = mstrSQL_Main1 & " SELECT A.MAIN           AS CD "
                 mstrSQL_Main1 = mstrSQL_Main1 & "       ,A.SUB            AS SUB "
                 mstrSQL_Main1 = mstrSQL_Main1 & "       ,NVL(A.VALUE1, 0) AS VALUE1 "

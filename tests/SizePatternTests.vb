@@ -82,6 +82,10 @@ Public Class SizePatternTests
         txtSearch.Text = "1"
         psbKey(frm, 11, fncSteps(fncMsg(lstMsg)))
         Assert.Equal({"対象データは見つかりませんでした"}, lstMsg)
+        ' 空のコード範囲は 0 と読む
+        fncCtl(Of TextBox)(frm, "txtCond3_From").Text = ""
+        subSearch("rdbCd", "rdbFront", "")
+        Assert.Equal({1, 2, 3}, fncCDs(frm))
         psbKey(frm, 1)
     End Sub
 
