@@ -35,7 +35,7 @@ Public Class mFrmRptPrint
 
     End Sub
 
-    Private Sub mFrmRptBumon_get_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub mFrmRptPrint_Load(sender As Object, e As EventArgs) Handles Me.Load
         gobjCommDB.pfcGetSysdate()
         gobjCommDB.pfcGetRrinrSEQ_999()
 
@@ -52,7 +52,7 @@ Public Class mFrmRptPrint
                 ' 42 becomes "00000042".
                 gobjCommDB.psbログ出力(mstrPGMID & "," & "サイズパターンプレビュー" & " ,文書管理連番 :" & Format(gobjCommDB.mintPrintSEQ_999, "00000000") & ",担当者 : " & Format(glngIni担当者, "000000000000"))
             Case 2
-                Dim blnDefaultPinter1 As Boolean = False
+                Dim blnDefaultPrinter1 As Boolean = False
                 Me.Viewer1.Document = Report.Document
 
                 ' "NON" means no printer is configured, so printing shows the print dialog and
@@ -63,16 +63,16 @@ Public Class mFrmRptPrint
                 Else
                     ' The configured name must match an installed printer name exactly. If no
                     ' printer matches, printing falls back to the dialog path below.
-                    For Each lngw As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
-                        If lngw = gstrIniプリンター Then
+                    For Each strPrinter As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
+                        If strPrinter = gstrIniプリンター Then
                             Report.Document.Printer.PrinterName = gstrIniプリンター
                             Report.Run(False)
                             GrapeCity.ActiveReports.PrintExtension.Print(Report.Document, False, False, False)
-                            blnDefaultPinter1 = True
+                            blnDefaultPrinter1 = True
                             Exit For
                         End If
                     Next
-                    If Not blnDefaultPinter1 Then
+                    If Not blnDefaultPrinter1 Then
                         Report.Run(False)
                         GrapeCity.ActiveReports.PrintExtension.Print(Report.Document, True, True, False)
                     End If
@@ -104,7 +104,7 @@ Public Class mFrmRptPrint
         End If
     End Sub
 
-    Private Sub rptfrmWA0402_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub mFrmRptPrint_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Dim ts As ToolStrip = Me.Viewer1.Toolbar.ToolStrip
 
         ' The print button is added before the close button.

@@ -486,7 +486,7 @@ Public Class mFrmSizePattern_Out
                 frmViewer = Nothing
 
             Case FＰＤＦ
-                ret = subPDFFile_Out()
+                ret = fncPDFFile_Out()
 
                 ' The viewer opens only when the save dialog returned status 0.
                 If ret = 0 Then
@@ -518,7 +518,7 @@ Public Class mFrmSizePattern_Out
 
     End Sub
 
-    Private Function subPDFFile_Out() As Integer
+    Private Function fncPDFFile_Out() As Integer
 
         gobjCommDB.mstrCSV_Write_Title = "サイズパターンＰＤＦ書出し"
         gobjCommDB.mstrCSV_Write_Path = gstrIniPDF_PATH
@@ -687,10 +687,10 @@ Public Class mFrmSizePattern_Out
         NnsTxtSearch.Focus()
 
     End Sub
-    Private Sub rdbKana_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub rdbNm_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
                                         Handles rdbNm.CheckedChanged
 
-        '===================================rdbKana_CheckedChanged()
+        '===================================rdbNm_CheckedChanged()
 
         pnlCd_Kana_Ctrl()
         NnsTxtSearch.Focus()
@@ -994,10 +994,10 @@ Public Class mFrmSizePattern_Out
         subOutData_Set()
 
     End Sub
-    Private Sub dgvSIRKRT_CellContentClick(ByVal sender As Object,
-                                           ByVal e As DataGridViewCellEventArgs) Handles dgvBody.CellContentClick
+    Private Sub dgvbody_CellContentClick(ByVal sender As Object,
+                                         ByVal e As DataGridViewCellEventArgs) Handles dgvBody.CellContentClick
 
-        '===================================dgvSIRKRT_CellContentClick()
+        '===================================dgvbody_CellContentClick()
 
         If e.ColumnIndex = 0 And e.RowIndex >= 0 Then
 
