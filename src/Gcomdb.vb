@@ -102,7 +102,7 @@ Public Class Gcomdb
     '************************************************************
     'comment 文書管理連番 : 順序 PRINT_SEQ_999 の次の番号を mintPrintSEQ_999 に
     '************************************************************
-    Public Function pfcGetRrinrSEQ_999() As Boolean
+    Public Function pfcGetPrintSEQ_999() As Boolean
 
         Try
             mintPrintSEQ_999 = CInt(New OracleCommand("SELECT PRINT_SEQ_999.NEXTVAL FROM DUAL", mcnnMate).ExecuteScalar())

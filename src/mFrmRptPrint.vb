@@ -37,7 +37,7 @@ Public Class mFrmRptPrint
 
     Private Sub mFrmRptPrint_Load(sender As Object, e As EventArgs) Handles Me.Load
         gobjCommDB.pfcGetSysdate()
-        gobjCommDB.pfcGetRrinrSEQ_999()
+        gobjCommDB.pfcGetPrintSEQ_999()
 
         Select Case gintPrintType
             Case 1
