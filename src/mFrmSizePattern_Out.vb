@@ -443,7 +443,7 @@ Public Class mFrmSizePattern_Out
         ' this panel before they run.
         gcntFP = CntFP
         gcntFP.mcntFPintPbar(1) = 0
-        gcntFP.cntsubFP_Disp(F即印刷)
+        gcntFP.cntsubFP_Disp(6)
 
         ' Fkey処理()
 
@@ -750,8 +750,7 @@ Public Class mFrmSizePattern_Out
 
         If mode = 0 Then
             dgvBody.Visible = False
-            ' Index 3 is F中止, and 5 to 8 below are F印刷, F即印刷, FＰＤＦ and FＣＳＶ.
-            Fkey(3) = False
+            Fkey(F中止) = False
             Fkey(F選択) = False
             ' Checking rdbCd raises CheckedChanged, which selects partial match. rdbFront is set
             ' after it so that front match wins.
@@ -762,7 +761,7 @@ Public Class mFrmSizePattern_Out
 
         Else
             dgvBody.Visible = True
-            Fkey(3) = True
+            Fkey(F中止) = True
 
             If mintInMode = 0 Then
                 Fkey(F選択) = True
@@ -773,15 +772,15 @@ Public Class mFrmSizePattern_Out
         ' Print, PDF and CSV stay on while element 0 is False. mbln有効 only takes the caller's
         ' array on an F11 search, so until then all its elements are False.
         If mbln有効(0) = False Then
-            Fkey(5) = True
-            Fkey(6) = True
-            Fkey(7) = True
-            Fkey(8) = True
+            Fkey(F印刷) = True
+            Fkey(F即印刷) = True
+            Fkey(FＰＤＦ) = True
+            Fkey(FＣＳＶ) = True
         Else
-            Fkey(5) = False
-            Fkey(6) = False
-            Fkey(7) = False
-            Fkey(8) = False
+            Fkey(F印刷) = False
+            Fkey(F即印刷) = False
+            Fkey(FＰＤＦ) = False
+            Fkey(FＣＳＶ) = False
         End If
 
         subFkey_Function()
@@ -808,7 +807,7 @@ Public Class mFrmSizePattern_Out
         subFkey_Function()
 
         CntFP.mcntFPintPbar(0) = 0
-        gcntFP.cntsubFP_Disp(F即印刷)
+        gcntFP.cntsubFP_Disp(6)
         gcntFP.mcntFPstrMsg = ""
 
         CntFP.cntsubFP_Disp(5)
@@ -1212,7 +1211,7 @@ Public Class mFrmSizePattern_Out
             jj += 1
 
             gcntFP.mcntFPintPbar(1) = jj
-            gcntFP.cntsubFP_Disp(F即印刷)
+            gcntFP.cntsubFP_Disp(6)
 
             strTextW = ""
 
