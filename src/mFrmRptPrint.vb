@@ -30,7 +30,7 @@ Public Class mFrmRptPrint
             Me.Size = New Size(.PintFrmWidth, .PintFrmHeight)
             Me.Viewer1.Height = .PintVewHeight
             Me.Viewer1.Width = .PintVewWidth
-            Me.Viewer1.ReportViewer.Zoom = Convert.ToSingle(gobj画面.PdecZoom)
+            Me.Viewer1.ReportViewer.Zoom = .PdecZoom
         End With
 
     End Sub
@@ -170,13 +170,11 @@ Public Class mFrmRptPrint
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
         With Me
-            With Me
-                .StartPosition = FormStartPosition.CenterScreen
-                .MaximizeBox = False
-                .MinimizeBox = False
-                .FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
-                .BringToFront()
-            End With
+            .StartPosition = FormStartPosition.CenterScreen
+            .MaximizeBox = False
+            .MinimizeBox = False
+            .FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+            .BringToFront()
         End With
     End Sub
 End Class

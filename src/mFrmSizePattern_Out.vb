@@ -135,14 +135,11 @@ Public Class mFrmSizePattern_Out
         'comment フォームロード時の処理（起動処理）
         'vr 1.0.0 
         '************************************************************************************************************
-        Dim Myproc As Process
-
         gstrVER = "Ver " & Me.ProductVersion
         lblVer.Text = "Ver " & Me.ProductVersion
 
         Me.Text = "  "
         '----------------------
-        Myproc = Process.GetCurrentProcess
         gstrAPL_PATH = Application.StartupPath  'アプリケーション初期dirを退避
         gobjCommDB.mstrPATH = gstrAPL_PATH
 
@@ -180,22 +177,22 @@ Public Class mFrmSizePattern_Out
         ' XmlRead(初期設定.xml = システム初期設定)
         gintIni会社 = CInt(gobjCommDB.Xml初期設定.Xml会社)
         gintIni店舗 = CInt(gobjCommDB.Xml初期設定.Xml店舗)
-        gstrIni名称 = CStr(gobjCommDB.Xml初期設定.Xml名称)
+        gstrIni名称 = gobjCommDB.Xml初期設定.Xml名称
         gintIni端末 = CInt(gobjCommDB.Xml初期設定.Xml端末)
-        gstrIni端末名称 = CStr(gobjCommDB.Xml初期設定.Xml端末名称)
+        gstrIni端末名称 = gobjCommDB.Xml初期設定.Xml端末名称
         glngIni担当者 = CLng(gobjCommDB.Xml初期設定.Xml担当者)
         gintIni複数起動 = CInt(gobjCommDB.Xml初期設定.Xml複数起動)
-        gstrIniオラクル = CStr(gobjCommDB.Xml初期設定.Xmlオラクル)
-        gstrIniCSV_READ_PATH = CStr(gobjCommDB.Xml初期設定.XmlCSV_READ_PATH)
-        gstrIniCSV_READ_PATHLast = CStr(gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast)
+        gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル
+        gstrIniCSV_READ_PATH = gobjCommDB.Xml初期設定.XmlCSV_READ_PATH
+        gstrIniCSV_READ_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast
         gintIniCSV_READ_Last = CInt(gobjCommDB.Xml初期設定.XmlCSV_READ_Last)
-        gstrIniCSV_WRITE_PATH = CStr(gobjCommDB.Xml初期設定.XmlCSV_WRITE_PATH)
-        gstrIniCSV_WRITE_PATHLast = CStr(gobjCommDB.Xml初期設定.XmlCSV_WRITE_PATHLast)
+        gstrIniCSV_WRITE_PATH = gobjCommDB.Xml初期設定.XmlCSV_WRITE_PATH
+        gstrIniCSV_WRITE_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_WRITE_PATHLast
         gintIniCSV_WRITE_Last = CInt(gobjCommDB.Xml初期設定.XmlCSV_WRITE_Last)
-        gstrIniEXCEL_PATH = CStr(gobjCommDB.Xml初期設定.XmlEXCEL_PATH)
-        gstrIniPDF_PATH = CStr(gobjCommDB.Xml初期設定.XmlPDF_PATH)
-        gstrIniLOG_PATH = CStr(gobjCommDB.Xml初期設定.XmlLOG_PATH)
-        gstrIniLOG = CStr(gobjCommDB.Xml初期設定.XmlLOG)
+        gstrIniEXCEL_PATH = gobjCommDB.Xml初期設定.XmlEXCEL_PATH
+        gstrIniPDF_PATH = gobjCommDB.Xml初期設定.XmlPDF_PATH
+        gstrIniLOG_PATH = gobjCommDB.Xml初期設定.XmlLOG_PATH
+        gstrIniLOG = gobjCommDB.Xml初期設定.XmlLOG
         gintIni端末Level = CInt(gobjCommDB.Xml初期設定.Xml端末Level)
         gintIni担当Level = CInt(gobjCommDB.Xml初期設定.Xml担当Level)
         gintIniメンテMode = CInt(gobjCommDB.Xml初期設定.XmlメンテMode)
@@ -204,7 +201,7 @@ Public Class mFrmSizePattern_Out
         gintIniPrintNo = CInt(gobjCommDB.Xml初期設定.XmlPrintNo)
         gintIni検索 = CInt(gobjCommDB.Xml初期設定.Xml検索)
         gintIni処理店舗 = CInt(gobjCommDB.Xml初期設定.Xml処理店舗)
-        gstrIniプリンター = CStr(gobjCommDB.Xml初期設定.Xmlプリンター)
+        gstrIniプリンター = gobjCommDB.Xml初期設定.Xmlプリンター
         gintIni合計検証 = CInt(gobjCommDB.Xml初期設定.Xml合計検証)
         gintIniTotalPage = CInt(gobjCommDB.Xml初期設定.XmlTotalPage)
 
@@ -514,8 +511,6 @@ Public Class mFrmSizePattern_Out
 
         End Select
 
-        e = 0
-
     End Sub
 
     Private Function fncPDFFile_Out() As Integer
@@ -527,8 +522,6 @@ Public Class mFrmSizePattern_Out
         gobjCommDB.mstrCSV_Write_Filter_Chk = ".PDF"
 
         gobjCommDB.pfcCSV_Write_Main()
-
-        Dim strFileName As String = gobjCommDB.mstrCSV_Write_File_Name
 
         ' Status 0 is OK, 1 cancelled, 2 wrong file type, and anything else an error. The caller
         ' goes on only on 0.
@@ -866,8 +859,6 @@ Public Class mFrmSizePattern_Out
 
         '===================================fcGet_Exec()
 
-        Dim lngRecord As Decimal = 0
-
         fcGet_Exec = False
 
         Me.Refresh()
@@ -882,8 +873,6 @@ Public Class mFrmSizePattern_Out
                 If mintInMode = 0 Then
                     Fkey(F選択) = True
                 End If
-
-                lngRecord = CDec(gdtbSizePattern.Rows.Count)
 
                 If gdtbSizePattern.Rows.Count = 0 Then
                     Fkey(F選択) = False
@@ -924,8 +913,6 @@ Public Class mFrmSizePattern_Out
                 If mintInMode = 0 Then
                     Fkey(F選択) = True
                 End If
-
-                lngRecord = CDec(gdtbSizePattern.Rows.Count)
 
                 If gdtbSizePattern.Rows.Count = 0 Then
                     Fkey(F選択) = False
@@ -1016,7 +1003,7 @@ Public Class mFrmSizePattern_Out
         mblnOutFlag = True
         ' Reads the first two grid columns, CD and NM, of the current row.
         mlngOutCD = CInt(dgvBody.CurrentRow.Cells(0).Value)
-        mstrOutNM = CStr(dgvBody.CurrentRow.Cells(1).Value.ToString)
+        mstrOutNM = dgvBody.CurrentRow.Cells(1).Value.ToString
 
         ' In list mode the values are recorded but the form stays open. In selection mode it
         ' closes and the caller reads mlngOutCD and mstrOutNM.
@@ -1113,8 +1100,6 @@ Public Class mFrmSizePattern_Out
 
         'ファイル名の出力はGcomdbのパプリック変数で行う。今後。
         'mstrCSV_Write_File_Nameをそのまま使用してください。
-        Dim strFileName As String = gobjCommDB.mstrCSV_Write_File_Name
-
         Select Case gobjCommDB.mintCSV_Write_Status
             Case 0 'OK
 
